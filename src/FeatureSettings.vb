@@ -193,7 +193,7 @@ Public Class FeatureSettings
                     Dim lineRegex As Regex
                     Dim line As String = TextBox1.Lines(lineNum).Trim
                     If line.Contains("by") Then
-                        lineRegex = New Regex("^(\w*\s)(.*)by?(.*);$")
+                        lineRegex = New Regex("^(\w*\s)(.*)\sby\s(.*);$")
                     Else
                         lineRegex = New Regex("^(\w*\s)(.*)by?(.*);$")
                     End If

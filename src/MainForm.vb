@@ -21,6 +21,7 @@ Public Class MainForm
         For Each f As Feature In featureList
             FeaturesListBox.Items.Add(f.FeatureTag & " - " & f.Description)
         Next
+        AutoCloseFeaturesToolStripMenuItem.Checked = My.Settings.AutoCloseFeatures
     End Sub
 
     Private Sub OpenFontMetricsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenFontMetricsToolStripMenuItem.Click
@@ -28,6 +29,43 @@ Public Class MainForm
             LoadFontMetrics(OpenFileDialog1.FileName)
         End If
     End Sub
+
+    Private Sub GenerateFeaturesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GenerateFeaturesToolStripMenuItem.Click
+        Using features As New FeaturesForm(FeaturesCode())
+            features.ShowDialog(Me)
+        End Using
+    End Sub
+
+    Private Sub AutoCloseFeaturesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoCloseFeaturesToolStripMenuItem.Click
+        My.Settings.AutoCloseFeatures = AutoCloseFeaturesToolStripMenuItem.Checked
+    End Sub
+
+    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
+        My.Forms.About.ShowDialog(Me)
+    End Sub
+
+    Private Sub FeaturesListBox_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FeaturesListBox.DoubleClick
+        If FeaturesListBox.SelectedIndex >= 0 Then
+            Using settings As New FeatureSettings(featureList(FeaturesListBox.SelectedIndex))
+                settings.ShowDialog(Me)
+            End Using
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The feature file: a line for each class, a blank line, then each feature's block.
+    ''' </summary>
+    Public Function FeaturesCode() As String
+        Dim code As New System.Text.StringBuilder()
+        For Each cls As GlyphClass In classList
+            code.AppendLine("@" & cls.Name & " = [" & cls.Text & "];")
+        Next
+        code.AppendLine()
+        For Each f As Feature In featureList
+            code.Append(f.Text)
+        Next
+        Return code.ToString()
+    End Function
 
     ''' <summary>
     ''' Reads the glyphs of an Adobe Font Metrics file into glyphList, then derives each feature's

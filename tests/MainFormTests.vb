@@ -36,4 +36,28 @@ Public Class MainFormTests
         Assert.True(form.glyphList.Find(Function(g) g.Name = "b.sc").IsAlternate)
     End Sub
 
+    <Fact>
+    Public Sub FeaturesCodeHoldsTheClassLinesAndTheFeatureBlocks()
+        Dim form As New MainForm()
+        form.LoadFontMetrics(TestFont.WriteMetrics())
+        Assert.Equal(String.Join(Environment.NewLine, {
+            "@smcp_original = [a];",
+            "@smcp_replacement = [a.sc];",
+            "@sups_original = [five];",
+            "@sups_replacement = [fivesuperior];",
+            "",
+            "feature liga {",
+            "    sub f f i by f_f_i;",
+            "    sub f i by fi;",
+            "    sub f l by fl;",
+            "} liga;",
+            "feature smcp {",
+            "    sub a by a.sc;",
+            "} smcp;",
+            "feature sups {",
+            "    sub five by fivesuperior;",
+            "} sups;",
+            ""}), form.FeaturesCode())
+    End Sub
+
 End Class
