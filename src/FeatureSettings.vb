@@ -192,10 +192,10 @@ Public Class FeatureSettings
                 For lineNum As Integer = startingLine To endingLine
                     Dim lineRegex As Regex
                     Dim line As String = TextBox1.Lines(lineNum).Trim
-                    If line.Contains("by") Then
+                    If line.Contains(" by ") Then
                         lineRegex = New Regex("^(\w*\s)(.*)\sby\s(.*);$")
                     Else
-                        lineRegex = New Regex("^(\w*\s)(.*)by?(.*);$")
+                        lineRegex = New Regex("^(\w*\s)(.*);$")
                     End If
 
                     ' A line that does not match is dropped, and the group values go into the rule

@@ -10,11 +10,12 @@ Public Class Rule
     Private _sortOrder As Integer
 
     ''' <summary>
-    ''' The rule's line in the feature block. Each part is trimmed, so a rule read back from this
-    ''' text gives the same text.
+    ''' The rule's line in the feature block, with no "by" part when there is no replacement. Each
+    ''' part is trimmed, so a rule read back from this text gives the same text.
     ''' </summary>
     Public ReadOnly Property Text() As String
         Get
+            If _replacement.Trim.Length = 0 Then Return String.Format("    {0} {1};", _tag.Trim, _original.Trim)
             Return String.Format("    {0} {1} by {2};", _tag.Trim, _original.Trim, _replacement.Trim)
         End Get
     End Property

@@ -53,9 +53,9 @@ Public Class FeatureSettingsTests
     <Fact>
     Public Sub OkParsesTheEditedMarkup()
         Dim settings As FeatureSettings = ShowSettings("smcp")
-        settings.TextBox1.Text = String.Join(Environment.NewLine, {"feature smcp {", "    sub a by a.sc;", "    sub b by b.sc;", "} smcp;", ""})
+        settings.TextBox1.Text = String.Join(Environment.NewLine, {"feature smcp {", "    script latn;", "    sub a by a.sc;", "    sub b by b.sc;", "} smcp;", ""})
         settings.OK_Button.PerformClick()
-        Assert.Equal({"sub a by a.sc;", "sub b by b.sc;"}, RuleTexts(settings))
+        Assert.Equal({"script latn;", "sub a by a.sc;", "sub b by b.sc;"}, RuleTexts(settings))
     End Sub
 
     <Fact>
