@@ -67,8 +67,8 @@ Public Class Feature
             Dim output As New StringBuilder()
             output.AppendLine("feature " & _featureTag & " {")
             If _rules.Count > 0 Then
-                For Each ruleix As Rule In _rules
-                    output.AppendLine(ruleix.Text)
+                For Each currentRule As Rule In _rules
+                    output.AppendLine(currentRule.Text)
                 Next
             Else
                 ' A feature with no rules gives an empty string rather than an empty feature
