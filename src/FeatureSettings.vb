@@ -141,7 +141,7 @@ Public Class FeatureSettings
         Dim tagName As String = "sub"
         Dim original As String = String.Empty
         Dim replacement As String = String.Empty
-        Dim repeatCount As Integer = 0
+        Dim sortOrder As Integer = 0
 
         Select Case RuleBuilderMode
             Case RuleBuilderModes.Glyphs
@@ -168,7 +168,7 @@ Public Class FeatureSettings
 
         ' A rule is only added when original is non-empty, while replacement may be empty.
         If Not String.IsNullOrEmpty(original) Then
-            Dim newRule As New Rule(tagName, original, replacement, repeatCount)
+            Dim newRule As New Rule(tagName, original, replacement, sortOrder)
             SelectedFeature.Rules.Add(newRule)
         End If
     End Sub
