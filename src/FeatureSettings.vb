@@ -200,13 +200,13 @@ Public Class FeatureSettings
 
                     ' A line that does not match is dropped, and the group values go into the rule
                     ' untrimmed.
-                    Dim match As MatchCollection = lineRegex.Matches(line)
-                    If match.Count > 0 Then
-                        If match(0).Groups.Count > 0 Then
-                            Dim tn As String = match(0).Groups(1).Value
-                            Dim original As String = match(0).Groups(2).Value
-                            Dim replacement As String = match(0).Groups(3).Value
-                            Dim newRule As New Rule(tn, original, replacement)
+                    Dim matches As MatchCollection = lineRegex.Matches(line)
+                    If matches.Count > 0 Then
+                        If matches(0).Groups.Count > 0 Then
+                            Dim tagName As String = matches(0).Groups(1).Value
+                            Dim original As String = matches(0).Groups(2).Value
+                            Dim replacement As String = matches(0).Groups(3).Value
+                            Dim newRule As New Rule(tagName, original, replacement)
                             SelectedFeature.Rules.Add(newRule)
 
                         End If
